@@ -201,7 +201,7 @@ Public Class ConfigurationForm
     End Sub
 
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
-        ColorDialog1.Color = WedgeColor
+        ColorDialog1.Color = ConfigurationSettings.WedgeColor
         If ColorDialog1.ShowDialog() <> DialogResult.Cancel Then
             ConfigurationSettings.WedgeColor = ColorDialog1.Color
             Button2.BackColor = ConfigurationSettings.WedgeColor

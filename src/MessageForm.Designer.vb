@@ -1,0 +1,53 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class MessageForm
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(MessageForm))
+        Me.MessageList = New System.Windows.Forms.ListBox()
+        Me.SuspendLayout()
+        '
+        'MessageList
+        '
+        Me.MessageList.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.MessageList.FormattingEnabled = True
+        Me.MessageList.HorizontalScrollbar = True
+        Me.MessageList.Location = New System.Drawing.Point(0, 0)
+        Me.MessageList.Name = "MessageList"
+        Me.MessageList.Size = New System.Drawing.Size(600, 400)
+        Me.MessageList.TabIndex = 0
+        '
+        'MessageForm
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(600, 400)
+        Me.Controls.Add(Me.MessageList)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Name = "MessageForm"
+        Me.Text = "SCIT PRO - LOG"
+        Me.ResumeLayout(False)
+
+    End Sub
+
+    Friend WithEvents MessageList As System.Windows.Forms.ListBox
+End Class
