@@ -64,6 +64,7 @@ Module CommonRoutines
             reader.Close()
             scitlines = Split(Replace(Encoding.ASCII.GetString(readit), "   UNKNOWN   ", "UNK/UNK/  UNK", 1, -1, CompareMethod.Text), vbLf, -1, CompareMethod.Text)
             ScitForm.StormTableGrid.Rows.Clear()
+            Array.Clear(Storm_Cells, 0, Storm_Cells.Length)
             Counter_Cells = 0
             Counter_MESO = 0
             Counter_TVS = 0
@@ -550,16 +551,16 @@ Module CommonRoutines
             Dim totalDataGridViewWidth As Integer = 0
 
             If iDeclutterLimit = 32 Then
-                For i As Integer = 0 To ScitForm.StormTableGrid.Rows.GetRowCount(DataGridViewElementStates.None) - 1
+                For i As Integer = 0 To ScitForm.StormTableGrid.Rows.Count - 1
                     totalDataGridViewHeight += ScitForm.StormTableGrid.Rows(i).Height
                 Next
             Else
-                For i As Integer = 0 To Math.Min(iDeclutterLimit, ScitForm.StormTableGrid.Rows.GetRowCount(DataGridViewElementStates.None) - 1)
+                For i As Integer = 0 To Math.Min(iDeclutterLimit, ScitForm.StormTableGrid.Rows.Count - 1)
                     totalDataGridViewHeight += ScitForm.StormTableGrid.Rows(i).Height
                 Next
             End If
 
-            For i As Integer = 0 To ScitForm.StormTableGrid.Columns.GetColumnCount(DataGridViewElementStates.Visible) - 1
+            For i As Integer = 0 To ScitForm.StormTableGrid.Columns.Cast(Of DataGridViewColumn)().Count(Function(c) c.Visible) - 1
                 totalDataGridViewWidth += ScitForm.StormTableGrid.Columns.Item(i).Width
             Next
 
@@ -761,6 +762,7 @@ Module CommonRoutines
         MESO_TRENDS(MesoTrendIndex).depth_hgt = MESO_Cells(meso_cell_index).depth_hgt
         MESO_TRENDS(MesoTrendIndex).msi = MESO_Cells(meso_cell_index).msi
         MESO_TRENDS(MesoTrendIndex).tvs = MESO_Cells(meso_cell_index).tvs
+        MESO_TRENDS(MesoTrendIndex).cell_time = CLng(DateAndTime.Timer)
 
         MesoTrendIndex += 1
 
@@ -2210,7 +2212,7 @@ get_out:
 
                     client.SslProtocols = SslProtocols.Default
                     client.Connect(EmailSettings.smtp_server, EmailSettings.smtp_port, EmailSettings.bSSL)
-                    client.Authenticate(EmailSettings.email_address, EmailForm.emailpassword.Text)
+                    client.Authenticate(EmailSettings.email_address, New Simple3Des(Simple3DESPassword).DecryptData(EmailSettings.email_password))
 
                     If client.IsAuthenticated Then
                         Dim message As New MimeMessage()

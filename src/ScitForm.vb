@@ -83,7 +83,7 @@ Public Class ScitForm
 
         GetNEXRADData()
 
-        For x As Integer = 1 To UBound(NEXRAD_DB) - 1
+        For x As Integer = 0 To UBound(NEXRAD_DB) - 1
             If NEXRAD_DB(x).ICAO_CODE = ICAO_CODE Then
                 ICAO_CODE = NEXRAD_DB(x).ICAO_CODE
                 ICAO_CITY = NEXRAD_DB(x).city_name.TrimEnd & ", " & NEXRAD_DB(x).state.TrimEnd

@@ -1,0 +1,72 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Puts the program where ScitForm's Load leaves it once the licence check has passed, which
+''' it never does here: a working folder with the shipped data files, the default site and its
+''' towns, the cell attributes and the alarm settings. The forms are the program's own default
+''' instances.
+''' </summary>
+Friend Module TestHost
+    Friend ReadOnly StubState As String = If(Environment.GetEnvironmentVariable("SCITPRO_STUBS"), "/tmp/scitpro-stubs")
+    Private ReadOnly ProgramFolder As String = Path.GetDirectoryName(GetType(ScitForm).Assembly.Location)
+
+    Friend ReadOnly Property Forms As Global.ScitPro.My.MyProject.MyForms
+        Get
+            Return Global.ScitPro.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>A fresh working folder and the state of a fresh start behind the licence.</summary>
+    Friend Sub StartBehindLicence()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "scitpro-test-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        For Each name As String In {"NexradSites.txt", "MasterCitiesList.gis", "CellAttibutes.txt", "AlarmSettings.bin"}
+            File.Copy(Path.Combine(ProgramFolder, name), Path.Combine(folder, name))
+        Next
+        Directory.SetCurrentDirectory(folder)
+
+        ConfigurationSettings = New Config_settings_type With {.ShowIcons = True, .ShowCone = True, .ShowLeader = True, .ShowLeaderDots = True,
+            .ShowRangeRinge = True, .ShowCellID = True, .DefaultColors = True, .DisplayETA = True, .AutoStart = True, .ArcWidth = 30, .LineWidth = 1,
+            .TransParent = 175, .Shading = 60, .CellIDFont = New Font("Arial", 16, FontStyle.Regular, GraphicsUnit.Pixel), .CellIDColor = Color.White}
+        FilterSettings = New Filter_settings_type With {.max_track_range = 128, .filter_operation = 2}
+        EmailSettings = New Email_settings_type
+        FTPSettings = New Ftp_settings_type
+        iDeclutterLimit = 32
+        ICAO_CODE = "KLWX"
+        GetNEXRADData()
+        Dim site As Nexrad_db_type = NEXRAD_DB.First(Function(s) s.ICAO_CODE = ICAO_CODE)
+        RDR_LATITUDE = site.latitude
+        RDR_LONGITUDE = site.longitude
+        PreviousRadarSiteStatus = 1
+        CurrentRadarSiteStatus = 1
+        RadarSiteStatus = 0
+        ReadCellAttribFile()
+        PopulateNexradCities()
+        AlarmSettings = ReadAlarmFile()
+        ReLocateRadarSite(ICAO_CODE)
+        Array.Clear(Storm_Cells, 0, Storm_Cells.Length)
+        Array.Clear(MESO_Cells, 0, MESO_Cells.Length)
+        IsActivity = 0
+        bEmailSent = False
+        CellBeingTracked = Nothing
+        Forms.FilterForm.CellIDCheckBox.Checked = False
+        Forms.FilterForm.CellIDTextBox.Text = ""
+    End Sub
+
+    ''' <summary>One tick of ScitForm's Timer1, through the handler that the timer raises.</summary>
+    Friend Sub TickTimer()
+        GetType(Timer).GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Forms.ScitForm.Timer1, {EventArgs.Empty})
+    End Sub
+
+    Friend Function StormTableIds() As List(Of String)
+        Return Forms.ScitForm.StormTableGrid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(1).Value)).ToList()
+    End Function
+
+    ''' <summary>The stand-in's products, as the program downloads them, for tests that change one.</summary>
+    Friend Function Product(name As String) As Byte()
+        Dim root As String = Path.Combine(ProgramFolder, "..", "..", "..", "..", "..", "stubs", "noaa", "SL.us008001", "DF.of", "DC.radar")
+        Return File.ReadAllBytes(Path.Combine(root, name, "SI.klwx", "sn.last"))
+    End Function
+End Module
