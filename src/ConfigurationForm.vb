@@ -251,14 +251,14 @@ Public Class ConfigurationForm
         If MessageBox.Show("Do You Wish To Deaactivate The License On This Computer?", "SCIT PRO - DEACTIVATE LICENSE", MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, _
                MessageBoxDefaultButton.Button1, MessageBoxOptions.DefaultDesktopOnly) = DialogResult.Yes Then
             ' The licence fields are cleared and written to the config file before exit, so the
-            ' deactivation still holds at the next start. End then stops the process at once, even
-            ' if Application.Exit has not finished.
+            ' deactivation still holds at the next start. Closing the main window runs its shutdown,
+            ' and End then stops the process at once.
             RemoveUserLicense()
             ConfigurationSettings.LicensedOrderNumber = Nothing
             ConfigurationSettings.LicensedUserName = Nothing
             ConfigurationSettings.CurrentLicenseFileNumberInUse = Nothing
             WriteConfigFile(ConfigurationSettings)
-            Application.Exit()
+            ScitForm.Close()
             End
         End If
     End Sub

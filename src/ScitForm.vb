@@ -37,7 +37,7 @@ Public Class ScitForm
             If (LicensedUserName = Nothing Or LicensedOrderNumber = Nothing) Then
                 DialogResult = LicenseKey.ShowDialog()
                 If (DialogResult = Windows.Forms.DialogResult.Cancel) Then
-                    System.Windows.Forms.Application.Exit()
+                    Me.Close()
                     End
                 End If
             Else
@@ -57,7 +57,7 @@ Public Class ScitForm
                     If (CheckActiveLicensesRunning() = True) Then
                         Exit While
                     Else
-                        Application.Exit()
+                        Me.Close()
                         End
                     End If
                 Else
@@ -577,7 +577,6 @@ Public Class ScitForm
         Loop
 
         Console.WriteLine("After Sleep...")
-        Application.Exit()
 
         End
 
