@@ -506,7 +506,7 @@ Public Class ScitForm
             table = New DataTable
             ' After Exit For, i still indexes the matching entry, so its cell id labels the chart.
             table = GetMesoChartData(iMesoID, MESO_TRENDS(i).cell_id)
-            series1.Points.DataBind(table.AsDataView(), "time", "y,y2", "AxisLabel=time")
+            series1.Points.DataBind(table.DefaultView, "time", "y,y2", "AxisLabel=time")
             MesoTrendForm.Show()
         End If
 

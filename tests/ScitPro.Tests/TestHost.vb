@@ -11,6 +11,7 @@ Imports System.Reflection
 Friend Module TestHost
     Friend ReadOnly StubState As String = If(Environment.GetEnvironmentVariable("SCITPRO_STUBS"), "/tmp/scitpro-stubs")
     Private ReadOnly ProgramFolder As String = Path.GetDirectoryName(GetType(ScitForm).Assembly.Location)
+    Friend ReadOnly TestFolder As String = Path.GetFullPath(Path.Combine(ProgramFolder, "..", "..", ".."))
 
     Friend ReadOnly Property Forms As Global.ScitPro.My.MyProject.MyForms
         Get
@@ -39,20 +40,16 @@ Friend Module TestHost
         Dim site As Nexrad_db_type = NEXRAD_DB.First(Function(s) s.ICAO_CODE = ICAO_CODE)
         RDR_LATITUDE = site.latitude
         RDR_LONGITUDE = site.longitude
-        PreviousRadarSiteStatus = 1
-        CurrentRadarSiteStatus = 1
         RadarSiteStatus = 0
         ReadCellAttribFile()
-        PopulateNexradCities()
         AlarmSettings = ReadAlarmFile()
         ReLocateRadarSite(ICAO_CODE)
-        Array.Clear(Storm_Cells, 0, Storm_Cells.Length)
         Array.Clear(MESO_Cells, 0, MESO_Cells.Length)
         IsActivity = 0
+        LastMESODataReportTime = 0
         bEmailSent = False
         CellBeingTracked = Nothing
         Forms.FilterForm.CellIDCheckBox.Checked = False
-        Forms.FilterForm.CellIDTextBox.Text = ""
     End Sub
 
     ''' <summary>One tick of ScitForm's Timer1, through the handler that the timer raises.</summary>
@@ -60,13 +57,48 @@ Friend Module TestHost
         GetType(Timer).GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Forms.ScitForm.Timer1, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>A report as GetSCITFilesFromServer processes it, from products the test writes.</summary>
+    Friend Sub RunReport(Optional scit As Byte() = Nothing, Optional meso As Byte() = Nothing, Optional tvs As Byte() = Nothing)
+        File.WriteAllBytes("meso.last", If(meso, Product("DS.141md")))
+        ProcessMESO()
+        File.WriteAllBytes("tvs.last", If(tvs, Product("DS.61tvs")))
+        ProcessTVS()
+        File.WriteAllBytes("scit.last", If(scit, Product("DS.p37cr")))
+        ProcessSCIT()
+        LastSCITDataReportTime = SCITDataReportTime
+    End Sub
+
+    ''' <summary>The stand-in's product, as the program downloads it.</summary>
+    Friend Function Product(name As String) As Byte()
+        Return File.ReadAllBytes(Path.Combine(TestFolder, "..", "..", "stubs", "noaa", "SL.us008001", "DF.of", "DC.radar", name, "SI.klwx", "sn.last"))
+    End Function
+
+    ''' <summary>A product with a piece of its text replaced by one of the same length.</summary>
+    Friend Function Changed(data As Byte(), oldText As String, newText As String) As Byte()
+        Dim latin1 As System.Text.Encoding = System.Text.Encoding.GetEncoding(28591)
+        Dim text As String = latin1.GetString(data)
+        Assert.Contains(oldText, text)
+        Return latin1.GetBytes(text.Replace(oldText, newText))
+    End Function
+
     Friend Function StormTableIds() As List(Of String)
         Return Forms.ScitForm.StormTableGrid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(1).Value)).ToList()
     End Function
 
-    ''' <summary>The stand-in's products, as the program downloads them, for tests that change one.</summary>
-    Friend Function Product(name As String) As Byte()
-        Dim root As String = Path.Combine(ProgramFolder, "..", "..", "..", "..", "..", "stubs", "noaa", "SL.us008001", "DF.of", "DC.radar")
-        Return File.ReadAllBytes(Path.Combine(root, name, "SI.klwx", "sn.last"))
+    Friend Function PassedFilter() As List(Of String)
+        Return Forms.ScitForm.StormTableGrid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso CStr(r.Cells(0).Value) = "True").Select(Function(r) CStr(r.Cells(1).Value)).OrderBy(Function(id) id).ToList()
     End Function
+
+    ''' <summary>Answers the modal dialog that the next action opens, once it is shown.</summary>
+    Friend Sub AnswerDialog(answer As Action(Of Form))
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
+                               If dialog IsNot Nothing Then
+                                   t.Stop()
+                                   answer(dialog)
+                               End If
+                           End Sub
+        t.Start()
+    End Sub
 End Module
