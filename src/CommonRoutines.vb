@@ -1739,7 +1739,7 @@ Module CommonRoutines
             complete = True
             Select Case ConfigurationSettings.NEXRADSortMethod
                 Case 1
-                    For index = 0 To UBound(NEXRAD_DB) - 1
+                    For index = 0 To UBound(NEXRAD_DB) - 2
                         If NEXRAD_DB(index).ICAO_CODE > NEXRAD_DB(index + 1).ICAO_CODE Then
                             tempCell_db = NEXRAD_DB(index + 1)
                             NEXRAD_DB(index + 1) = NEXRAD_DB(index)
@@ -1748,7 +1748,7 @@ Module CommonRoutines
                         End If
                     Next
                 Case 2
-                    For index = 0 To UBound(NEXRAD_DB) - 1
+                    For index = 0 To UBound(NEXRAD_DB) - 2
                         If NEXRAD_DB(index).state > NEXRAD_DB(index + 1).state Then
                             tempCell_db = NEXRAD_DB(index + 1)
                             NEXRAD_DB(index + 1) = NEXRAD_DB(index)

@@ -553,10 +553,10 @@ Partial Class ConfigurationForm
         '
         'NEXRADGridView
         '
-        Me.NEXRADGridView.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.NEXRADGridView.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
         Me.NEXRADGridView.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.NEXRADGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ICAO, Me.STATE, Me.CITY})
+        Me.NEXRADGridView.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.NEXRADGridView.Location = New System.Drawing.Point(12, 25)
         Me.NEXRADGridView.MultiSelect = False
         Me.NEXRADGridView.Name = "NEXRADGridView"

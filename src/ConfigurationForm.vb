@@ -116,6 +116,11 @@ Public Class ConfigurationForm
         End If
     End Sub
 
+    Private Sub NEXRADGridView_ColumnHeaderMouseClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles NEXRADGridView.ColumnHeaderMouseClick
+        ' Mono raises this, and no CellContentClick, for a click on a column header.
+        NEXRADGridView_CellContentClick(sender, New System.Windows.Forms.DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex))
+    End Sub
+
     ''' <summary>
     ''' Unchecked converts to False. In that case the status text on the main form is cleared as
     ''' well.
