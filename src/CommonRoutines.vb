@@ -584,7 +584,7 @@ Module CommonRoutines
                 If ConfigurationSettings.strImageSavePath <> Nothing Then
 
                     fname = ConfigurationSettings.strImageSavePath
-                    If Right(fname, 1) <> "\" Then fname &= "\"
+                    If Right(fname, 1) <> IO.Path.DirectorySeparatorChar Then fname &= IO.Path.DirectorySeparatorChar
                     bmp.Save(fname & "ScitTable.png")
 
                 Else

@@ -20,6 +20,11 @@ Public Class StormDataTests
         TimeElapsedSinceLastRadarStatusCheck = (Date.Now.TimeOfDay.TotalSeconds + 43200) Mod 86400
         SCITDataReportTime = CInt(Date.UtcNow.AddHours(12).ToString("ddHHmm"))
         TimeElapsedSinceLastProcess = DATA_RETRY_TIME
+        ConfigurationSettings.strImageSavePath = Directory.CreateDirectory("images").FullName
+        Dim uploaded As String = Path.Combine(Directory.CreateDirectory(Path.Combine(StubState, "upload", "scit")).FullName, "ScitTable.png")
+        File.Delete(uploaded)
+        FTPSettings = New Ftp_settings_type With {.enableFTP = True, .ftp_server = "localhost:2121", .ftp_folder = "scit", .ftp_user = "scit",
+            .ftp_password = New Simple3Des(Simple3DESPassword).EncryptData("scitpass")}
 
         TickTimer()
 
@@ -43,7 +48,7 @@ Public Class StormDataTests
         Assert.Contains(",1,""R5"",""       ID: R5\n", placeFile)
         Assert.Contains("Polygon:", placeFile)
         Assert.Equal({"Herndon", "Reston", "Sterling"}, File.ReadAllLines("eta.txt").Select(Function(l) l.Split(ControlChars.Tab)(3)).OrderBy(Function(t) t))
-        Assert.True(New FileInfo("ScitTable.png").Length > 0)
+        Assert.Equal(File.ReadAllBytes(Path.Combine("images", "ScitTable.png")), File.ReadAllBytes(uploaded))
 
         Assert.Equal(5, CellTrendIndex)
         TimeElapsedSinceLastProcess = DATA_RETRY_TIME

@@ -36,6 +36,8 @@ Public Class TrendTests
 
         Assert.True(Forms.ETAForm.Visible)
         Assert.Equal({"Herndon", "Reston", "Sterling"}, Forms.ETAForm.ETAList.Items.Cast(Of String)().Select(Function(i) i.Split({"     "}, StringSplitOptions.None)(1).Trim()).OrderBy(Function(t) t))
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Forms.ETAForm.ETAList, {New KeyEventArgs(Keys.Control Or Keys.C)})
+        Assert.Equal(3, Clipboard.GetText().Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries).Length)
         Forms.CellTrendForm.Hide()
         Forms.MesoTrendForm.Hide()
         Forms.ETAForm.Hide()
