@@ -20,6 +20,8 @@ Public Class StormDataTests
         TimeElapsedSinceLastRadarStatusCheck = (Date.Now.TimeOfDay.TotalSeconds + 43200) Mod 86400
         SCITDataReportTime = CInt(Date.UtcNow.AddHours(12).ToString("ddHHmm"))
         TimeElapsedSinceLastProcess = DATA_RETRY_TIME
+        ConfigurationSettings.UpdateLocation = True
+        TimeLastAutoLocationCheck = TimeElapsedSinceLastRadarStatusCheck
         ConfigurationSettings.strImageSavePath = Directory.CreateDirectory("images").FullName
         Dim uploaded As String = Path.Combine(Directory.CreateDirectory(Path.Combine(StubState, "upload", "scit")).FullName, "ScitTable.png")
         File.Delete(uploaded)
