@@ -50,7 +50,9 @@ Public Class TrendTests
         DoubleClickCell("R5")
         Assert.True(Forms.CellTrendForm.Visible)
 
-        RunReport(scit:=Changed(Changed(Product("DS.p37cr"), "151432", "151437"), "R5    260", "Z1    260"))
+        Dim withoutR5 As Byte() = Changed(Product("DS.p37cr"), "R5    260/ 20   TVS     7      60/ 90/  1.75", New String(" "c, 44))
+        RunReport(scit:=Changed(withoutR5, "151432", "151437"))
+        Assert.Equal(4, StormTableIds().Count)
 
         Assert.False(Forms.CellTrendForm.Visible)
         Assert.Null(CellBeingTracked)
