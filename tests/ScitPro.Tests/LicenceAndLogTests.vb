@@ -25,6 +25,9 @@ Public Class LicenceAndLogTests
         ConfigurationSettings.EnableLogging = True
         Forms.MessageForm.LogMsg("second message")
 
+        Forms.MessageForm.Show()
+        Forms.MessageForm.Close()
+        Assert.False(Forms.MessageForm.IsDisposed)
         Dim listed = Forms.MessageForm.MessageList.Items.Cast(Of String)().ToList()
         Assert.EndsWith(" - first message", listed(listed.Count - 2))
         Assert.EndsWith(" - second message", listed.Last())

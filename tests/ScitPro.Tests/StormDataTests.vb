@@ -35,6 +35,9 @@ Public Class StormDataTests
         Assert.Equal("REPORT TIME: 14:32 UTC", Forms.ScitForm.ToolStripStatusLabel1.Text)
         Assert.Equal("ACTIVE CELLS - KLWX - STERLING, VA (UP)", Forms.ScitForm.Label1.Text)
         With Forms.StatusForm
+            .Show()
+            .Close()
+            Assert.False(.IsDisposed)
             Assert.Equal("14:32", .ReportTime.Text)
             Assert.Equal("STERLING, VA", .City.Text)
             Assert.Equal("Online", .RDAStatus.Text)
