@@ -1,10 +1,4 @@
-Imports System.Reflection
-
 Public Class FilterAndConfigurationTests
-
-    Private Shared Sub Raise(control As Object, method As String, args As EventArgs)
-        control.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(control, {args})
-    End Sub
 
     Private Shared Function ApplyFilter(setUp As Action(Of FilterForm)) As List(Of String)
         Dim window As FilterForm = Forms.FilterForm

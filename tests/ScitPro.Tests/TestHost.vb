@@ -54,7 +54,12 @@ Friend Module TestHost
 
     ''' <summary>One tick of ScitForm's Timer1, through the handler that the timer raises.</summary>
     Friend Sub TickTimer()
-        GetType(Timer).GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Forms.ScitForm.Timer1, {EventArgs.Empty})
+        Raise(Forms.ScitForm.Timer1, "OnTick", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Raises a control's event as a user's action does, through its protected On method.</summary>
+    Friend Sub Raise(control As Object, method As String, args As EventArgs)
+        control.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(control, {args})
     End Sub
 
     ''' <summary>A report as GetSCITFilesFromServer processes it, from products the test writes.</summary>

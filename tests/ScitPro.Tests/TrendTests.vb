@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports System.Windows.Forms.DataVisualization.Charting
 
 Public Class TrendTests
@@ -6,7 +5,7 @@ Public Class TrendTests
     Private Shared Sub DoubleClickCell(id As String)
         Dim grid As DataGridView = Forms.ScitForm.StormTableGrid
         Dim row As Integer = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(1).Value) = id).Index
-        GetType(DataGridView).GetMethod("OnCellContentDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(1, row)})
+        Raise(grid, "OnCellContentDoubleClick", New DataGridViewCellEventArgs(1, row))
     End Sub
 
     <Fact>
@@ -36,7 +35,7 @@ Public Class TrendTests
 
         Assert.True(Forms.ETAForm.Visible)
         Assert.Equal({"Herndon", "Reston", "Sterling"}, Forms.ETAForm.ETAList.Items.Cast(Of String)().Select(Function(i) i.Split({"     "}, StringSplitOptions.None)(1).Trim()).OrderBy(Function(t) t))
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Forms.ETAForm.ETAList, {New KeyEventArgs(Keys.Control Or Keys.C)})
+        Raise(Forms.ETAForm.ETAList, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.C))
         Assert.Equal(3, Clipboard.GetText().Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries).Length)
         Forms.CellTrendForm.Hide()
         Forms.MesoTrendForm.Hide()
