@@ -266,7 +266,7 @@ Module Common
     Public LastSCITDataReportTime As Integer
     Public MESODataReportTime As Integer
     Public LastMESODataReportTime As Integer
-    Public TimeSinceLastUpdate As Date
+    Public TimeSinceLastUpdate As Date = Now
     Public TimeElapsedSinceLastProcess As Integer
     Public TimeElapsedSinceLastRadarStatusCheck As Double
     Public TimeElapsedSinceLastLicenseFileUpload As Long
