@@ -114,6 +114,7 @@ Public Class ScitForm
         ' Zero means unset, so the default tracking range is 128 and the default operation is 2.
         If FilterSettings.max_track_range = 0 Then FilterSettings.max_track_range = 128
         If FilterSettings.filter_operation = 0 Then FilterSettings.filter_operation = 2 'and conditions
+        If FilterSettings.clutter_limit = 0 Then FilterSettings.clutter_limit = 32 'all cells
 
         iDeclutterLimit = FilterSettings.clutter_limit
 
