@@ -402,6 +402,11 @@ Public Class ScitForm
         End If
     End Sub
 
+    Private Sub StormTableGrid_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles StormTableGrid.CellDoubleClick
+        ' Mono raises this, and no CellContentDoubleClick, for a double-click on a cell.
+        StormTableGrid_CellContentDoubleClick(sender, e)
+    End Sub
+
     Private Sub LOGToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LOGToolStripMenuItem.Click
         MessageForm.Visible = True
     End Sub

@@ -2,10 +2,11 @@ Imports System.Windows.Forms.DataVisualization.Charting
 
 Public Class TrendTests
 
+    ''' <summary>A double-click on the cell's ID, through the event that a double-click raises under Mono.</summary>
     Private Shared Sub DoubleClickCell(id As String)
         Dim grid As DataGridView = Forms.ScitForm.StormTableGrid
         Dim row As Integer = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(1).Value) = id).Index
-        Raise(grid, "OnCellContentDoubleClick", New DataGridViewCellEventArgs(1, row))
+        Raise(grid, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, row))
     End Sub
 
     <Fact>
