@@ -60,7 +60,7 @@ Module CommonRoutines
             eta = My.Computer.FileSystem.OpenTextFileWriter("eta.txt", False)
             Dim reader As New FileStream("scit.last", FileMode.Open)
             Dim readit(reader.Length - 1) As Byte
-            reader.Read(readit, 0, readit.Length - 1)
+            reader.Read(readit, 0, readit.Length)
             reader.Close()
             scitlines = Split(Replace(Encoding.ASCII.GetString(readit), "   UNKNOWN   ", "UNK/UNK/  UNK", 1, -1, CompareMethod.Text), vbLf, -1, CompareMethod.Text)
             ScitForm.StormTableGrid.Rows.Clear()
@@ -77,7 +77,7 @@ Module CommonRoutines
             iDeclutterCounter = 0
 
 
-            For loop_var = 0 To UBound(scitlines) - 1
+            For loop_var = 0 To UBound(scitlines)
 
                 If loop_var = 0 Then
 
@@ -211,13 +211,13 @@ Module CommonRoutines
 
 
                                         If Val(strMeso) >= 5 Then
-                                            strCellRank = String.Format("{000}", strMeso) & String.Format("{000}", strPosh) & _
-                                             String.Format("{000}", (Val(strHail) * 100).ToString) & _
-                                             String.Format("{00}", strDBZ.ToString)
+                                            strCellRank = String.Format("{0:000}", Val(strMeso)) & String.Format("{0:000}", Val(strPosh)) & _
+                                             String.Format("{0:000}", Val(strHail) * 100) & _
+                                             String.Format("{0:00}", Val(strDBZ))
                                         Else
-                                            strCellRank = String.Format("{000}", strPosh) & _
-                                             String.Format("{000}", (Val(strHail) * 100).ToString) & _
-                                             String.Format("{00}", strDBZ.ToString)
+                                            strCellRank = String.Format("{0:000}", Val(strPosh)) & _
+                                             String.Format("{0:000}", Val(strHail) * 100) & _
+                                             String.Format("{0:00}", Val(strDBZ))
 
                                         End If
                                         scit_rank = CLng(strCellRank)
@@ -325,7 +325,7 @@ Module CommonRoutines
                 scit_pf_path += "      DBZ: " & Str(Storm_Cells(i).dbz) & "\n"
                 scit_pf_path += "      POH: " & Str(Storm_Cells(i).poh) & "%\n"
                 scit_pf_path += "     POSH: " & Str(Storm_Cells(i).posh) & "%\n"
-                scit_pf_path += "Hail Size: " & Format("{0.00}", Storm_Cells(i).hail_size.ToString) & " In\n"
+                scit_pf_path += "Hail Size: " & Format(Storm_Cells(i).hail_size, "0.00") & " In\n"
                 scit_pf_path += "      VIL: " & Str(Storm_Cells(i).vil) & "\n"
                 scit_pf_path += " Echo Top: " & Str(Storm_Cells(i).echo_tops) & " Ft\n"
                 scit_pf_path += "     Gust: " & Str(Int(Storm_Cells(i).gust)) & " Kts"
@@ -343,7 +343,7 @@ Module CommonRoutines
                         strClosestCellID += "DIR : " & Str(Storm_Cells(i).direction) & vbCrLf
                         strClosestCellID += "SPD: " & Str(Storm_Cells(i).speed) & vbCrLf
                         strClosestCellID += "DBZ: " & Str(Storm_Cells(i).dbz) & vbCrLf
-                        strClosestCellID += "HAIL SZ:  " + Format("{0.00}", Storm_Cells(i).hail_size.ToString) + vbCrLf
+                        strClosestCellID += "HAIL SZ:  " + Format(Storm_Cells(i).hail_size, "0.00") + vbCrLf
                         strClosestCellID += "Echo Top: " & Str(Storm_Cells(i).echo_tops) & " Ft" + vbCrLf
                         strClosestCellID += "GUST: " & Str(Int(Storm_Cells(i).gust)) & " Kts" + vbCrLf
                         strClosestCellID += "MESO/TVS: " & Storm_Cells(i).meso & " / " & Storm_Cells(i).tvs
@@ -367,7 +367,7 @@ Module CommonRoutines
                             detailText = "\r     ID: " & Storm_Cells(i).id & "\n"
                             detailText += "      POH: " & Str(Storm_Cells(i).poh) & "%\n"
                             detailText += "     POSH: " & Str(Storm_Cells(i).posh) & "%\n"
-                            detailText += "Hail Size: " & Format("{0.00}", Storm_Cells(i).hail_size.ToString) & " In\n"
+                            detailText += "Hail Size: " & Format(Storm_Cells(i).hail_size, "0.00") & " In\n"
                             detailText += "      VIL: " & Str(Storm_Cells(i).vil)
                             ps.WriteLine("Icon: " & Str(Cell_latitude) & ", " & Str(Cell_longitude) & ",0,3," _
                                                 & Int(4.0F * Storm_Cells(i).hail_size + 1.0F).ToString & "," & detailText)
@@ -646,6 +646,8 @@ Module CommonRoutines
             ProcessAlerts(index)
 
         Catch ex As Exception
+            If ps IsNot Nothing Then ps.Close()
+            If eta IsNot Nothing Then eta.Close()
             DisplayExMsg(ex, "ProcessSCIT", "ProcessSCIT", "ProcessSCIT Exception Error", False)
             MsgBox(ex.StackTrace)
         End Try
@@ -907,7 +909,7 @@ Module CommonRoutines
 
         If LTrim(TVS_Cells(Index).feat_type) = "TVS" Then
             placeFile.WriteLine("Icon: " & Str(t_latitude) & ", " _
-                    & Str(t_longitude) & ",0,5," & (TVS_Cells(Index).LL_DV / 10.0 + 1.0).ToString() & "," & msg_text)
+                    & Str(t_longitude) & ",0,5," & Int(TVS_Cells(Index).LL_DV / 10.0 + 1.0).ToString() & "," & msg_text)
         Else
             placeFile.WriteLine("Icon: " & Str(t_latitude) & ", " _
                     & Str(t_longitude) & ",0,6,1," & msg_text)
@@ -1450,7 +1452,7 @@ Module CommonRoutines
             buffer = ifl.ReadLine
             If buffer = Nothing Then Exit While
             words = Split(buffer, "|")
-            If words.Length > 8 Then
+            If words.Length > 8 And Diagnostics.Debugger.IsAttached Then
                 Diagnostics.Debugger.Break()
             End If
             lat = words(5)

@@ -51,6 +51,7 @@ Public Class StormDataTests
         Dim placeFile As String = File.ReadAllText("SCIT_PF.txt")
         Assert.Contains("Title: SCIT Place File For KLWX", placeFile)
         Assert.Contains(",1,""R5"",""       ID: R5\n", placeFile)
+        Assert.Contains("Hail Size: 0.50 In\n", placeFile)
         Assert.Contains("Polygon:", placeFile)
         Assert.Equal({"Herndon", "Reston", "Sterling"}, File.ReadAllLines("eta.txt").Select(Function(l) l.Split(ControlChars.Tab)(3)).OrderBy(Function(t) t))
         Assert.Equal(File.ReadAllBytes(Path.Combine("images", "ScitTable.png")), File.ReadAllBytes(uploaded))
@@ -105,8 +106,13 @@ Public Class StormDataTests
         Dim placeFile As String = File.ReadAllText("SCIT_PF.txt")
         Assert.Contains(",0,4, 9,Meso ID: 186", placeFile)
         Assert.Contains(",0,4, 2,Meso ID: 211", placeFile)
-        Assert.Contains(",0,5,7.1,       Type:  TVS", placeFile)
+        Assert.Contains(",0,5,7,       Type:  TVS", placeFile)
         Assert.Contains(",0,6,1,       Type: ETVS", placeFile)
+
+        Dim endingWithItsTable() As Byte = Product("DS.p37cr").Reverse().Skip(4).Reverse().ToArray()
+        Assert.Equal(10, endingWithItsTable.Last())
+        RunReport(scit:=endingWithItsTable)
+        Assert.Equal(5, StormTableIds().Count)
     End Sub
 
     <Fact>
@@ -117,6 +123,10 @@ Public Class StormDataTests
         iDeclutterLimit = 2
         RunReport()
         Assert.Equal({"H4", "R5"}, PassedFilter())
+        ' K2's POSH of 1 outranks B7's 0, however many digits their hail sizes have.
+        iDeclutterLimit = 3
+        RunReport(scit:=Changed(Changed(Product("DS.p37cr"), "   UNKNOWN   ", " 1/  0/ 0.00 "), "0/  0/  0.00", "0/  0/  0.25"))
+        Assert.Equal({"H4", "K2", "R5"}, PassedFilter())
     End Sub
 
     <Fact>
