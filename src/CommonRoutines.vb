@@ -541,8 +541,7 @@ Module CommonRoutines
             Else
 
                 If bEmailSent = False And EmailSettings.cell_alerts Then
-                    SendEmailAlerts(strClosestCellID)
-                    bEmailSent = True
+                    bEmailSent = SendEmailAlerts(strClosestCellID)
                 End If
 
             End If
@@ -2212,7 +2211,7 @@ get_out:
 
                 Using client As New MailKit.Net.Smtp.SmtpClient
 
-                    client.SslProtocols = SslProtocols.Default
+                    client.SslProtocols = SslProtocols.Tls12
                     client.Connect(EmailSettings.smtp_server, EmailSettings.smtp_port, EmailSettings.bSSL)
                     client.Authenticate(EmailSettings.email_address, New Simple3Des(Simple3DESPassword).DecryptData(EmailSettings.email_password))
 
@@ -2240,7 +2239,7 @@ get_out:
             Next
             Return True
         Catch ex As Exception
-            Console.WriteLine(ex.Message)
+            DisplayExMsg(ex, "EMAIL", "SendEmailAlerts", "Error Sending E-Mail Alert", False)
             Return False
         End Try
 

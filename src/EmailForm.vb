@@ -26,6 +26,12 @@ Public Class EmailForm
    End Sub
 
    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+      Dim port As Integer
+      ' Empty or non-numeric port text stores nothing.
+      If Not Integer.TryParse(serverport.Text, port) Then
+         MessageBox.Show("The port must be a number.", "SCIT PRO - EMAIL SETTINGS", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+         Exit Sub
+      End If
       Common.EmailSettings.email_address = emailaddress.Text
       Dim simple As New Simple3Des(Common.Simple3DESPassword)
       ' An empty box equals Nothing in VB, so a blank password is stored as an empty string,
@@ -38,9 +44,7 @@ Public Class EmailForm
 
       Common.EmailSettings.email_recipients = emailrecipients.Text
       Common.EmailSettings.smtp_server = serverurl.Text
-      ' Empty or non-numeric port text throws here, after the fields above are already changed in
-      ' memory and before the file is written.
-      Common.EmailSettings.smtp_port = CInt(serverport.Text)
+      Common.EmailSettings.smtp_port = port
       ' Unchecked is 0 and gives False; Checked and Indeterminate both give True.
       Common.EmailSettings.bSSL = CBool(SecureCheckBox.CheckState)
       Common.EmailSettings.cell_alerts = CBool(CellCheckBox.CheckState)

@@ -32,8 +32,17 @@ Public Class EmailTests
         window.emailpassword.Text = "scitpass"
         window.emailrecipients.Text = "first@example.test,second@example.test"
         window.serverurl.Text = "localhost"
-        window.serverport.Text = "2525"
+        window.serverport.Text = "25 25"
         window.SecureCheckBox.Checked = False
+        Dim refused As Boolean
+        AnswerDialog(Sub(f)
+                         refused = True
+                         f.Close()
+                     End Sub)
+        window.Button2.PerformClick()
+        Assert.True(refused)
+        Assert.Null(EmailSettings.email_address)
+        window.serverport.Text = "2525"
         window.Button2.PerformClick()
         Dim answered As Boolean
         AnswerDialog(Sub(f)
