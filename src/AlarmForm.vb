@@ -15,33 +15,41 @@ Public Class AlarmForm
             CellActivityCheckBox.Checked = True
         End If
 
-        Dim synth As New SpeechSynthesizer
         Dim voicelist As String
-        ' List order follows GetInstalledVoices, so the selected index is saved as voiceIndex.
-        For i As Integer = 0 To synth.GetInstalledVoices().Count - 1 Step 1
-            voicelist = synth.GetInstalledVoices().Item(i).VoiceInfo.Name.ToUpper
-            VoiceListBox.Items.Add(voicelist)
-        Next
+        Using synth As New SpeechSynthesizer
+            ' List order follows GetInstalledVoices, so the selected index is saved as voiceIndex.
+            For i As Integer = 0 To synth.GetInstalledVoices().Count - 1 Step 1
+                voicelist = synth.GetInstalledVoices().Item(i).VoiceInfo.Name.ToUpper
+                VoiceListBox.Items.Add(voicelist)
+            Next
+        End Using
+        If Common.AlarmSettings.voiceIndex < VoiceListBox.Items.Count Then VoiceListBox.SelectedIndex = Common.AlarmSettings.voiceIndex
 
     End Sub
 
-    Private Sub AlarmForm_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-        ' Closing only hides the form, so the same instance is shown again later.
-        e.Cancel = True
-        Me.Hide()
+    Private Sub AlarmForm_Closing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' The user's close only hides the form, so the same instance is shown again later.
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 
     Private Sub SaveButton_Click(sender As Object, e As EventArgs) Handles SaveButton.Click
         'Save into file...
+        Dim mesoValue, severeHailValue, hailValue As Byte
+        ' Empty, non-numeric or out-of-range text (0 to 255) in any box stores nothing.
+        If Not (Byte.TryParse(MESOTextBox.Text, mesoValue) And Byte.TryParse(SEVEREHAILTextBox.Text, severeHailValue) And Byte.TryParse(HAILTextBox.Text, hailValue)) Then
+            MessageBox.Show("The alarm values must be whole numbers from 0 to 255.", "SCIT PRO - ALARM SETTINGS", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         Common.AlarmSettings.tvs_check = TVSCheckBox.Checked
         Common.AlarmSettings.meso_check = MESOCheckBox.Checked
         Common.AlarmSettings.severeHail_check = SEVEREHAILCheckBox.Checked
         Common.AlarmSettings.Hail_check = HAILCheckBox.Checked
-        ' CByte throws on empty, non-numeric or out-of-range text (0 to 255), after the check
-        ' boxes are already stored and before the file is written.
-        Common.AlarmSettings.meso_value = CByte(MESOTextBox.Text)
-        Common.AlarmSettings.severeHail_value = CByte(SEVEREHAILTextBox.Text)
-        Common.AlarmSettings.Hail_value = CByte(HAILTextBox.Text)
+        Common.AlarmSettings.meso_value = mesoValue
+        Common.AlarmSettings.severeHail_value = severeHailValue
+        Common.AlarmSettings.Hail_value = hailValue
         Common.AlarmSettings.alarm_activity = CellActivityCheckBox.Checked
         If VoiceListBox.SelectedIndex >= 0 Then
 

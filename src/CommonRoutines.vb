@@ -2625,13 +2625,14 @@ get_out:
         Try
             If Not ConfigurationSettings.bPlayAlerts Then Exit Sub
 
-            Dim synth As New Synthesis.SpeechSynthesizer
-            synth.Rate = -2
-            synth.Volume = AlarmSettings.voiceVol
+            Using synth As New Synthesis.SpeechSynthesizer
+                synth.Rate = -2
+                synth.Volume = AlarmSettings.voiceVol
 
-            Dim value As String = synth.GetInstalledVoices.Item(AlarmSettings.voiceIndex).VoiceInfo.Name.ToString
-            synth.SelectVoice(value)
-            synth.Speak(soundText)
+                Dim value As String = synth.GetInstalledVoices.Item(AlarmSettings.voiceIndex).VoiceInfo.Name.ToString
+                synth.SelectVoice(value)
+                synth.Speak(soundText)
+            End Using
 
         Catch ex As Exception
 

@@ -17,6 +17,7 @@ Namespace Global.System.Speech.Synthesis
     End Class
 
     Public Class SpeechSynthesizer
+        Implements IDisposable
         Private _voice As VoiceInfo
 
         ' -10 to 10, 0 being the normal speed.
@@ -50,6 +51,10 @@ Namespace Global.System.Speech.Synthesis
             Dim args As String = String.Format("-s {0} -a {1}", 175 + 15 * Math.Max(-6, Math.Min(10, Rate)), Math.Max(0, Math.Min(100, Volume)))
             If _voice IsNot Nothing Then args &= " -v " & _voice.Language
             RunEspeak(args & " """ & textToSpeak.Replace("""", "\""") & """")
+        End Sub
+
+        ' Each Speak's espeak-ng has ended by the time it returns, so nothing is left to release.
+        Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
 
         Private Shared Function RunEspeak(arguments As String) As String

@@ -34,10 +34,21 @@ Public Class AlarmTests
 
     <Fact>
     Public Sub SavedAlarmSettingsAreReadBackAndShownInTheStatusBar()
+        AlarmSettings.voiceIndex = 2
+        Forms.AlarmForm = Nothing
         Dim window As AlarmForm = Forms.AlarmForm
         window.Show()
         window.TVSCheckBox.Checked = True
         window.MESOTextBox.Text = "4"
+        window.HAILTextBox.Text = "256"
+        Dim answered As Boolean
+        AnswerDialog(Sub(f)
+                         answered = True
+                         f.Close()
+                     End Sub)
+        window.SaveButton.PerformClick()
+        Assert.True(answered)
+        Assert.False(AlarmSettings.tvs_check)
         window.HAILTextBox.Text = "2"
         window.SaveButton.PerformClick()
         window.Hide()
@@ -46,6 +57,7 @@ Public Class AlarmTests
         Assert.True(AlarmSettings.tvs_check)
         Assert.Equal(4, AlarmSettings.meso_value)
         Assert.Equal(2, AlarmSettings.Hail_value)
+        Assert.Equal(2, AlarmSettings.voiceIndex)
         Assert.Contains("ALARMS", Forms.ScitForm.ToolStripStatusLabel3.Text)
     End Sub
 
