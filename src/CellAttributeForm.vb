@@ -24,9 +24,11 @@ Public Class CellAttributeForm
         ResetToZero()
     End Sub
 
-    Private Sub CellAttributeForm_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-        ' Closing only hides the form, so the same instance is shown again later.
-        e.Cancel = True
-        Me.Hide()
+    Private Sub CellAttributeForm_Closing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' The user's close only hides the form, so the same instance is shown again later.
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 End Class

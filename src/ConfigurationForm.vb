@@ -48,12 +48,12 @@ Public Class ConfigurationForm
         ' select default NEXRAD Site
         LoadNEXRADList()
         For i = 0 To NEXRADGridView.Rows.Count - 1
-            If NEXRADGridView.Rows(i).Cells(0).Value Is ICAO_CODE Then
+            If NEXRADGridView.Rows(i).Cells(0).Value = ICAO_CODE Then
                 NEXRADGridView.Rows(i).Selected = True
                 NEXRADGridView.CurrentCell = NEXRADGridView.Rows(i).Cells(0)
                 ' Fills the site details for the station that was selected when the form loaded.
                 For ICAOIndex = 0 To UBound(NEXRAD_DB) - 1
-                    If NEXRAD_DB(ICAOIndex).ICAO_CODE Is NEXRADGridView.Rows(i).Cells(0).Value Then
+                    If NEXRAD_DB(ICAOIndex).ICAO_CODE = NEXRADGridView.Rows(i).Cells(0).Value Then
                         ICAOLabel.Text = NEXRAD_DB(ICAOIndex).ICAO_CODE
                         CityLabel.Text = NEXRAD_DB(ICAOIndex).city_name.TrimEnd() + ", " + NEXRAD_DB(ICAOIndex).state.TrimEnd
                         LatLongLabel.Text = NEXRAD_DB(ICAOIndex).latitude.ToString + " / " + NEXRAD_DB(ICAOIndex).longitude.ToString()
@@ -228,10 +228,11 @@ Public Class ConfigurationForm
 
     ''' <summary>
     ''' The typed value is saved only when Enter is pressed, and the live reference latitude is
-    ''' updated at the same time. Leaving the box without Enter keeps the old value.
+    ''' updated at the same time. Leaving the box without Enter, or text that is not a number,
+    ''' keeps the old value.
     ''' </summary>
     Private Sub AltRefLatitudeTextBox_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles AltRefLatitudeTextBox.KeyPress
-        If e.KeyChar = Convert.ToChar(Keys.Return) Then
+        If e.KeyChar = Convert.ToChar(Keys.Return) AndAlso IsNumeric(AltRefLatitudeTextBox.Text) Then
             ConfigurationSettings.AltRefLatitude = AltRefLatitudeTextBox.Text
             Ref_Point_Latitude = ConfigurationSettings.AltRefLatitude
         End If
@@ -241,7 +242,7 @@ Public Class ConfigurationForm
     ''' Same rule as latitude: the value is committed only on Enter.
     ''' </summary>
     Private Sub AltRefLongitudeTextBox_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles AltRefLongitudeTextBox.KeyPress
-        If e.KeyChar = Convert.ToChar(Keys.Return) Then
+        If e.KeyChar = Convert.ToChar(Keys.Return) AndAlso IsNumeric(AltRefLongitudeTextBox.Text) Then
             ConfigurationSettings.AltRefLongitude = AltRefLongitudeTextBox.Text
             Ref_Point_Longitude = ConfigurationSettings.AltRefLongitude
         End If

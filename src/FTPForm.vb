@@ -28,10 +28,12 @@ Public Class FTPForm
         WriteFTPFile(FTPSettings)
     End Sub
 
-    Private Sub FTPForm_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-        ' Closing only hides the form, so the same instance is shown again later.
-        e.Cancel = True
-        Me.Hide()
+    Private Sub FTPForm_Closing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' The user's close only hides the form, so the same instance is shown again later.
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 
     ''' <summary>

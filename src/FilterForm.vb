@@ -58,10 +58,12 @@ Public Class FilterForm
     End Sub
 
     Private Sub FilterForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Cancelling the close and hiding instead keeps the form and its settings alive for the
-        ' next time it is shown.
-        e.Cancel = True
-        Me.Hide()
+        ' Cancelling the user's close and hiding instead keeps the form and its settings alive for
+        ' the next time it is shown.
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 
     Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click

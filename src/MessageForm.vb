@@ -12,9 +12,11 @@ Public Class MessageForm
         End If
     End Sub
 
-    Private Sub MessageForm_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-        ' Closing only hides the form, so the messages are kept.
-        e.Cancel = True
-        Me.Hide()
+    Private Sub MessageForm_Closing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' The user's close only hides the form, so the messages are kept.
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 End Class

@@ -2,12 +2,14 @@ Imports System.ComponentModel
 
 Public Class StatusForm
     ''' <summary>
-    ''' Closing is cancelled and the form only hidden, so the same instance and its labels stay
-    ''' alive to be shown again.
+    ''' The user's close is cancelled and the form only hidden, so the same instance and its labels
+    ''' stay alive to be shown again.
     ''' </summary>
-    Private Sub StatusForm_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
-        Me.Hide()
-        e.Cancel = True
+    Private Sub StatusForm_Closing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.UserClosing Then
+            Me.Hide()
+            e.Cancel = True
+        End If
     End Sub
 
     ''' <summary>
@@ -84,7 +86,7 @@ Public Class StatusForm
             vcp_prod = "Indeterminate" & vbCrLf
         End If
         If (rda_alarms And 2) = 2 Then
-            vcp_prod = "Tower/Utilities" & vbCrLf
+            vcp_prod = vcp_prod + "Tower/Utilities" & vbCrLf
         End If
         If (rda_alarms And 4) = 4 Then
             vcp_prod = vcp_prod + "Pedestal" & vbCrLf

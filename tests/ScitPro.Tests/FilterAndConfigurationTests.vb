@@ -128,9 +128,24 @@ Public Class FilterAndConfigurationTests
         Assert.False(ConfigurationSettings.UseAltRefPoint)
         Raise(window.AltRefLongitudeTextBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
         window.UseAltRefPointCheckBox.Checked = True
+        window.AltRefLatitudeTextBox.Text = "39,5 N"
+        Raise(window.AltRefLatitudeTextBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+        window.AltRefLongitudeTextBox.Text = "W"
+        Raise(window.AltRefLongitudeTextBox, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
         window.Hide()
         Assert.True(ConfigurationSettings.UseAltRefPoint)
         Assert.Equal({39.5, -77.25}, {Ref_Point_Latitude, Ref_Point_Longitude})
+    End Sub
+
+    <Fact>
+    Public Sub WindowsThatTheUserClosesOnlyHideYetLetTheSystemCloseThem()
+        For Each window As Form In {Forms.FilterForm, Forms.AlarmForm, Forms.StatusForm, Forms.CellAttributeForm, Forms.FTPForm, Forms.MessageForm}
+            Dim byUser As New FormClosingEventArgs(CloseReason.UserClosing, False)
+            Raise(window, "OnFormClosing", byUser)
+            Dim bySystem As New FormClosingEventArgs(CloseReason.WindowsShutDown, False)
+            Raise(window, "OnFormClosing", bySystem)
+            Assert.Equal({True, False}, {byUser.Cancel, bySystem.Cancel})
+        Next
     End Sub
 
     <Fact>
