@@ -152,7 +152,7 @@ Public Class ScitForm
             ConfigurationSettings.AutoStart = True
             ConfigurationForm.Show()
         End If
-        DefaultMESOFont.Dispose()
+        If ConfigurationSettings.CellIDFont IsNot DefaultMESOFont Then DefaultMESOFont.Dispose()
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
@@ -183,17 +183,20 @@ Public Class ScitForm
                 ' The closing handler waits while this flag is set, so it must be cleared on every
                 ' path out of the download.
                 bDataDownloadActive = True
-                TimeElapsedSinceLastRadarStatusCheck = tStartTime.TimeOfDay.TotalSeconds
-                sURL = "ftp://tgftp.nws.noaa.gov/SL.us008001/DF.of/DC.radar/DS.p2gsm/SI." & LCase(ICAO_CODE) & "/sn.last"
-                sFilePath = "nexrad_status.last"
-                If System.IO.File.Exists(sFilePath) Then System.IO.File.Delete(sFilePath)
-                If FTPDownload(sURL, sFilePath) = True Then
-                    RadarSiteStatus = StatusForm.ProcessRadarStatusMsg
-                    StatusForm.RadarStatusCounter.Text = CStr(Val(StatusForm.RadarStatusCounter.Text) + 1)
-                End If
-                ToolStripStatusLabel2.Text = Nothing
-                GC.Collect()
-                bDataDownloadActive = False
+                Try
+                    TimeElapsedSinceLastRadarStatusCheck = tStartTime.TimeOfDay.TotalSeconds
+                    sURL = "ftp://tgftp.nws.noaa.gov/SL.us008001/DF.of/DC.radar/DS.p2gsm/SI." & LCase(ICAO_CODE) & "/sn.last"
+                    sFilePath = "nexrad_status.last"
+                    If System.IO.File.Exists(sFilePath) Then System.IO.File.Delete(sFilePath)
+                    If FTPDownload(sURL, sFilePath) = True Then
+                        RadarSiteStatus = StatusForm.ProcessRadarStatusMsg
+                        StatusForm.RadarStatusCounter.Text = CStr(Val(StatusForm.RadarStatusCounter.Text) + 1)
+                    End If
+                    ToolStripStatusLabel2.Text = Nothing
+                    GC.Collect()
+                Finally
+                    bDataDownloadActive = False
+                End Try
             End If
             If SCITDataReportTime <> Nothing Then
                 ' The report time is padded to six digits, and Mid is 1-based, so characters 3-4
@@ -241,50 +244,53 @@ Public Class ScitForm
         Dim sFilePath As String
         Dim sURL As String
         bDataDownloadActive = True
-        ToolStripStatusLabel2.Text = "Retrieving MESO Data..."
-        Me.Refresh()
-        sURL = "ftp://tgftp.nws.noaa.gov/SL.us008001/DF.of/DC.radar/DS.141md/SI." & LCase(ICAO_CODE) & "/sn.last"
-        sFilePath = "meso.last"
-        ' The old file is deleted first, so the File.Exists check after the download only sees a
-        ' file written by this attempt.
-        If System.IO.File.Exists(sFilePath) Then System.IO.File.Delete(sFilePath)
-        If FTPDownload(sURL, sFilePath) = True Then
-            If System.IO.File.Exists(sFilePath) Then ProcessMESO()
-        End If
-
-        ToolStripStatusLabel2.Text = "Retrieving TVS Data..."
-        Me.Refresh()
-        sURL = "ftp://tgftp.nws.noaa.gov/SL.us008001/DF.of/DC.radar/DS.61tvs/SI." & LCase(ICAO_CODE) & "/sn.last"
-        sFilePath = "tvs.last"
-        If System.IO.File.Exists(sFilePath) Then System.IO.File.Delete(sFilePath)
-        If FTPDownload(sURL, sFilePath) = True Then
-            If System.IO.File.Exists(sFilePath) Then ProcessTVS()
-        End If
-
-        ToolStripStatusLabel2.Text = "Retrieving SCIT Data..."
-        Me.Refresh()
-        sURL = "ftp://tgftp.nws.noaa.gov/SL.us008001/DF.of/DC.radar/DS.p37cr/SI." & LCase(ICAO_CODE) & "/sn.last"
-        sFilePath = "scit.last"
-
-        If System.IO.File.Exists(sFilePath) Then System.IO.File.Delete(sFilePath)
-        If FTPDownload(sURL, sFilePath) = True Then
-            StatusForm.StormDataCounter.Text = CStr(Val(StatusForm.StormDataCounter.Text) + 1)
-            If System.IO.File.Exists(sFilePath) Then
-                ProcessSCIT()
-                ' A repeated report time means no newer product was published. TimeSinceLastUpdate
-                ' is left alone, so the elapsed count keeps growing.
-                If SCITDataReportTime = LastSCITDataReportTime Then
-                    ToolStripStatusLabel2.Text = "Duplicate Data - " & Str(SCITDataReportTime)
-                Else
-                    TimeSinceLastUpdate = Now
-                End If
-                LastSCITDataReportTime = SCITDataReportTime
-                ' This is reset after any parse, including a duplicate, so the next fetch waits
-                ' the full DATA_RETRY_TIME again.
-                TimeElapsedSinceLastProcess = 0
+        Try
+            ToolStripStatusLabel2.Text = "Retrieving MESO Data..."
+            Me.Refresh()
+            sURL = "ftp://tgftp.nws.noaa.gov/SL.us008001/DF.of/DC.radar/DS.141md/SI." & LCase(ICAO_CODE) & "/sn.last"
+            sFilePath = "meso.last"
+            ' The old file is deleted first, so the File.Exists check after the download only sees a
+            ' file written by this attempt.
+            If System.IO.File.Exists(sFilePath) Then System.IO.File.Delete(sFilePath)
+            If FTPDownload(sURL, sFilePath) = True Then
+                If System.IO.File.Exists(sFilePath) Then ProcessMESO()
             End If
-        End If
-        bDataDownloadActive = False
+
+            ToolStripStatusLabel2.Text = "Retrieving TVS Data..."
+            Me.Refresh()
+            sURL = "ftp://tgftp.nws.noaa.gov/SL.us008001/DF.of/DC.radar/DS.61tvs/SI." & LCase(ICAO_CODE) & "/sn.last"
+            sFilePath = "tvs.last"
+            If System.IO.File.Exists(sFilePath) Then System.IO.File.Delete(sFilePath)
+            If FTPDownload(sURL, sFilePath) = True Then
+                If System.IO.File.Exists(sFilePath) Then ProcessTVS()
+            End If
+
+            ToolStripStatusLabel2.Text = "Retrieving SCIT Data..."
+            Me.Refresh()
+            sURL = "ftp://tgftp.nws.noaa.gov/SL.us008001/DF.of/DC.radar/DS.p37cr/SI." & LCase(ICAO_CODE) & "/sn.last"
+            sFilePath = "scit.last"
+
+            If System.IO.File.Exists(sFilePath) Then System.IO.File.Delete(sFilePath)
+            If FTPDownload(sURL, sFilePath) = True Then
+                StatusForm.StormDataCounter.Text = CStr(Val(StatusForm.StormDataCounter.Text) + 1)
+                If System.IO.File.Exists(sFilePath) Then
+                    ProcessSCIT()
+                    ' A repeated report time means no newer product was published. TimeSinceLastUpdate
+                    ' is left alone, so the elapsed count keeps growing.
+                    If SCITDataReportTime = LastSCITDataReportTime Then
+                        ToolStripStatusLabel2.Text = "Duplicate Data - " & Str(SCITDataReportTime)
+                    Else
+                        TimeSinceLastUpdate = Now
+                    End If
+                    LastSCITDataReportTime = SCITDataReportTime
+                    ' This is reset after any parse, including a duplicate, so the next fetch waits
+                    ' the full DATA_RETRY_TIME again.
+                    TimeElapsedSinceLastProcess = 0
+                End If
+            End If
+        Finally
+            bDataDownloadActive = False
+        End Try
 
     End Sub
 
@@ -593,15 +599,18 @@ Public Class ScitForm
         Dim cname As String
         Dim header() As String
         tReader = My.Computer.FileSystem.OpenTextFileReader("MasterCitiesList.gis")
-        Do
-            cname = tReader.ReadLine()
-            ' Reading stops at the end of the file or at the first empty line.
-            If cname = Nothing Then Exit Do
-            header = Split(cname, "|")
-            ' This prints the eighth pipe-separated field when it contains a comma.
-            If header(7).IndexOf(",") <> -1 Then Console.WriteLine(header(7))
-        Loop
-        tReader.Close()
+        Try
+            Do
+                cname = tReader.ReadLine()
+                ' Reading stops at the end of the file or at the first empty line.
+                If cname = Nothing Then Exit Do
+                header = Split(cname, "|")
+                ' This prints the eighth pipe-separated field when it contains a comma.
+                If header(7).IndexOf(",") <> -1 Then Console.WriteLine(header(7))
+            Loop
+        Finally
+            tReader.Close()
+        End Try
         Console.WriteLine("Done Test....")
 
     End Sub
