@@ -41,13 +41,9 @@ Public Class AlarmTests
         window.TVSCheckBox.Checked = True
         window.MESOTextBox.Text = "4"
         window.HAILTextBox.Text = "256"
-        Dim answered As Boolean
-        AnswerDialog(Sub(f)
-                         answered = True
-                         f.Close()
-                     End Sub)
+        Dim refused = CloseNextDialog()
         window.SaveButton.PerformClick()
-        Assert.True(answered)
+        Assert.True(refused.Value)
         Assert.False(AlarmSettings.tvs_check)
         window.HAILTextBox.Text = "2"
         window.SaveButton.PerformClick()

@@ -34,25 +34,17 @@ Public Class EmailTests
         window.serverurl.Text = "localhost"
         window.serverport.Text = "25 25"
         window.SecureCheckBox.Checked = False
-        Dim refused As Boolean
-        AnswerDialog(Sub(f)
-                         refused = True
-                         f.Close()
-                     End Sub)
+        Dim refused = CloseNextDialog()
         window.Button2.PerformClick()
-        Assert.True(refused)
+        Assert.True(refused.Value)
         Assert.Null(EmailSettings.email_address)
         window.serverport.Text = "2525"
         window.Button2.PerformClick()
-        Dim answered As Boolean
-        AnswerDialog(Sub(f)
-                         answered = True
-                         f.Close()
-                     End Sub)
+        Dim answered = CloseNextDialog()
         window.Button1.PerformClick()
         window.Hide()
 
-        Assert.True(answered)
+        Assert.True(answered.Value)
         Assert.NotEqual("scitpass", ReadEmailFile().email_password)
         Dim sent() As String = Messages()
         Assert.Equal(2, sent.Length)

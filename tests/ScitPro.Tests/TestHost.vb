@@ -94,6 +94,16 @@ Friend Module TestHost
         Return Forms.ScitForm.StormTableGrid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso CStr(r.Cells(0).Value) = "True").Select(Function(r) CStr(r.Cells(1).Value)).OrderBy(Function(id) id).ToList()
     End Function
 
+    ''' <summary>Closes the modal dialog that the next action opens; the box says whether one came.</summary>
+    Friend Function CloseNextDialog() As Runtime.CompilerServices.StrongBox(Of Boolean)
+        Dim shown As New Runtime.CompilerServices.StrongBox(Of Boolean)
+        AnswerDialog(Sub(f)
+                         shown.Value = True
+                         f.Close()
+                     End Sub)
+        Return shown
+    End Function
+
     ''' <summary>Answers the modal dialog that the next action opens, once it is shown.</summary>
     Friend Sub AnswerDialog(answer As Action(Of Form))
         Dim t As New Timer With {.Interval = 300}
