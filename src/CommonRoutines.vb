@@ -27,10 +27,10 @@ Module CommonRoutines
     Public Sub ProcessSCIT()
         Dim ps As IO.StreamWriter
         Dim eta As IO.StreamWriter
-        Dim scit_pf_path As String = Nothing
+        Dim cellPopupText As String = Nothing
         Dim iCellCount As Integer = 0
-        Dim iClosestTime As Integer = 999
-        Dim strClosestCellID As String = Nothing
+        Dim iClosestRange As Integer = 999
+        Dim strClosestCellAlert As String = Nothing
         Dim scitlines() As String
         Dim words() As String
         Dim loop_var As Integer
@@ -52,7 +52,7 @@ Module CommonRoutines
         Dim delimiterChars As String = Chr(0) & Chr(8) & Chr(0) & "N" & Chr(0) & Chr(1) & Chr(0) & Chr(0) & Chr(0)
         Dim bIPSent As Boolean = False
         Dim row As String() = Nothing
-        Dim iRemoveRowIndex As Integer
+        Dim iNewRowIndex As Integer
         Try
 
             ps = My.Computer.FileSystem.OpenTextFileWriter("SCIT_PF.txt", False, System.Text.Encoding.ASCII)
@@ -102,7 +102,7 @@ Module CommonRoutines
                         ps.WriteLine("IconFile: 6,25,25,12,12,""" & Application.StartupPath & "\etvs_icon.png""")
                     End If
 
-                    If ConfigurationSettings.ShowRangeRinge Then MakeRangeCirle(ps)
+                    If ConfigurationSettings.ShowRangeRinge Then MakeRangeCircle(ps)
 
                 Else
 
@@ -300,53 +300,53 @@ Module CommonRoutines
 
                 row = Nothing
 
-                iRemoveRowIndex = ScitForm.StormTableGrid.Rows.Count - 2
+                iNewRowIndex = ScitForm.StormTableGrid.Rows.Count - 2
 
-                ScitForm.StormTableGrid.Rows.Item(iRemoveRowIndex).DefaultCellStyle.SelectionBackColor = Color.Cyan
+                ScitForm.StormTableGrid.Rows.Item(iNewRowIndex).DefaultCellStyle.SelectionBackColor = Color.Cyan
 
                 'Process Color Attributes for table 
                 For k As FilterTypes = FilterTypes.tvs_filter To 13
 
-                    ScitForm.StormTableGrid.Rows.Item(iRemoveRowIndex).Cells(k).Style.BackColor =
-                        ApplyCellAttributes(k, ScitForm.StormTableGrid.Rows.Item(iRemoveRowIndex).Cells(k).Value.ToString)
+                    ScitForm.StormTableGrid.Rows.Item(iNewRowIndex).Cells(k).Style.BackColor =
+                        ApplyCellAttributes(k, ScitForm.StormTableGrid.Rows.Item(iNewRowIndex).Cells(k).Value.ToString)
                 Next
 
-                If ScitForm.StormTableGrid.Rows.Item(iRemoveRowIndex).Cells(3).Value Is "0/0" Then
+                If ScitForm.StormTableGrid.Rows.Item(iNewRowIndex).Cells(3).Value Is "0/0" Then
 
-                    ScitForm.StormTableGrid.Rows.Item(iRemoveRowIndex).Cells(3).Style.BackColor = Color.DarkGray
+                    ScitForm.StormTableGrid.Rows.Item(iNewRowIndex).Cells(3).Style.BackColor = Color.DarkGray
 
                 Else
-                    ScitForm.StormTableGrid.Rows.Item(iRemoveRowIndex).Cells(3).Style.BackColor = Color.White
+                    ScitForm.StormTableGrid.Rows.Item(iNewRowIndex).Cells(3).Style.BackColor = Color.White
                 End If
 
-                scit_pf_path = "       ID: " & Storm_Cells(i).id & "\n"
-                scit_pf_path += "   Motion: " & Str(Storm_Cells(i).direction) & "\n"
-                scit_pf_path += "    Speed: " & Str(Storm_Cells(i).speed) & " Kts\n"
-                scit_pf_path += "      DBZ: " & Str(Storm_Cells(i).dbz) & "\n"
-                scit_pf_path += "      POH: " & Str(Storm_Cells(i).poh) & "%\n"
-                scit_pf_path += "     POSH: " & Str(Storm_Cells(i).posh) & "%\n"
-                scit_pf_path += "Hail Size: " & Format(Storm_Cells(i).hail_size, "0.00") & " In\n"
-                scit_pf_path += "      VIL: " & Str(Storm_Cells(i).vil) & "\n"
-                scit_pf_path += " Echo Top: " & Str(Storm_Cells(i).echo_tops) & " Ft\n"
-                scit_pf_path += "     Gust: " & Str(Int(Storm_Cells(i).gust)) & " Kts"
+                cellPopupText = "       ID: " & Storm_Cells(i).id & "\n"
+                cellPopupText += "   Motion: " & Str(Storm_Cells(i).direction) & "\n"
+                cellPopupText += "    Speed: " & Str(Storm_Cells(i).speed) & " Kts\n"
+                cellPopupText += "      DBZ: " & Str(Storm_Cells(i).dbz) & "\n"
+                cellPopupText += "      POH: " & Str(Storm_Cells(i).poh) & "%\n"
+                cellPopupText += "     POSH: " & Str(Storm_Cells(i).posh) & "%\n"
+                cellPopupText += "Hail Size: " & Format(Storm_Cells(i).hail_size, "0.00") & " In\n"
+                cellPopupText += "      VIL: " & Str(Storm_Cells(i).vil) & "\n"
+                cellPopupText += " Echo Top: " & Str(Storm_Cells(i).echo_tops) & " Ft\n"
+                cellPopupText += "     Gust: " & Str(Int(Storm_Cells(i).gust)) & " Kts"
                 If Storm_Cells(i).passedFilterCheck = True Then
 
                     iCellCount += 1
-                    If Storm_Cells(i).rng < iClosestTime Then
-                        iClosestTime = Storm_Cells(i).rng
-                        strClosestCellID = Nothing
+                    If Storm_Cells(i).rng < iClosestRange Then
+                        iClosestRange = Storm_Cells(i).rng
+                        strClosestCellAlert = Nothing
 
 
-                        strClosestCellID += ComputeThunderstormLevel(i) & vbCrLf
-                        strClosestCellID += "ID: " + Storm_Cells(i).id & vbCrLf
-                        strClosestCellID += "AZ/RNG: " & Str(Storm_Cells(i).az) + "/" + Str(Storm_Cells(i).rng) + vbCrLf
-                        strClosestCellID += "DIR : " & Str(Storm_Cells(i).direction) & vbCrLf
-                        strClosestCellID += "SPD: " & Str(Storm_Cells(i).speed) & vbCrLf
-                        strClosestCellID += "DBZ: " & Str(Storm_Cells(i).dbz) & vbCrLf
-                        strClosestCellID += "HAIL SZ:  " + Format(Storm_Cells(i).hail_size, "0.00") + vbCrLf
-                        strClosestCellID += "Echo Top: " & Str(Storm_Cells(i).echo_tops) & " Ft" + vbCrLf
-                        strClosestCellID += "GUST: " & Str(Int(Storm_Cells(i).gust)) & " Kts" + vbCrLf
-                        strClosestCellID += "MESO/TVS: " & Storm_Cells(i).meso & " / " & Storm_Cells(i).tvs
+                        strClosestCellAlert += ComputeThunderstormLevel(i) & vbCrLf
+                        strClosestCellAlert += "ID: " + Storm_Cells(i).id & vbCrLf
+                        strClosestCellAlert += "AZ/RNG: " & Str(Storm_Cells(i).az) + "/" + Str(Storm_Cells(i).rng) + vbCrLf
+                        strClosestCellAlert += "DIR : " & Str(Storm_Cells(i).direction) & vbCrLf
+                        strClosestCellAlert += "SPD: " & Str(Storm_Cells(i).speed) & vbCrLf
+                        strClosestCellAlert += "DBZ: " & Str(Storm_Cells(i).dbz) & vbCrLf
+                        strClosestCellAlert += "HAIL SZ:  " + Format(Storm_Cells(i).hail_size, "0.00") + vbCrLf
+                        strClosestCellAlert += "Echo Top: " & Str(Storm_Cells(i).echo_tops) & " Ft" + vbCrLf
+                        strClosestCellAlert += "GUST: " & Str(Int(Storm_Cells(i).gust)) & " Kts" + vbCrLf
+                        strClosestCellAlert += "MESO/TVS: " & Storm_Cells(i).meso & " / " & Storm_Cells(i).tvs
                     End If
 
                     If Storm_Cells(i).speed > 0 Then
@@ -382,7 +382,7 @@ Module CommonRoutines
                     ps.WriteLine("Color:  " & ConfigurationSettings.CellIDColor.R.ToString() & " " & ConfigurationSettings.CellIDColor.G.ToString() _
                                     & " " & ConfigurationSettings.CellIDColor.B.ToString())
                     ps.WriteLine("Text: " & Str(t_latitude) & ", " & Str(t_longitude) & ",1,""" & Storm_Cells(i).id _
-                                & """,""" & scit_pf_path & """")
+                                & """,""" & cellPopupText & """")
                     If ConfigurationSettings.ShowIcons Then
                         For loop_var = LBound(MESO_Cells) To UBound(MESO_Cells)
                             If MESO_Cells(loop_var).cell_id = Storm_Cells(i).id Then
@@ -403,7 +403,7 @@ Module CommonRoutines
                     ps.WriteLine("Color:  " & ConfigurationSettings.CellIDColor.R.ToString() & " " & ConfigurationSettings.CellIDColor.G.ToString() _
                                     & " " & ConfigurationSettings.CellIDColor.B.ToString())
                     ps.WriteLine("Text: " & Str(Cell_latitude) & ", " & Str(Cell_longitude) & ",1,""" & Storm_Cells(i).id _
-                                & """,""" & scit_pf_path & """")
+                                & """,""" & cellPopupText & """")
                 End If
 
             Next
@@ -541,7 +541,7 @@ Module CommonRoutines
             Else
 
                 If bEmailSent = False And EmailSettings.cell_alerts Then
-                    bEmailSent = SendEmailAlerts(strClosestCellID)
+                    bEmailSent = SendEmailAlerts(strClosestCellAlert)
                 End If
 
             End If
@@ -942,8 +942,8 @@ Module CommonRoutines
         Dim poly_size As Single
         Dim radarResolution As Long
         Dim arc_end As Integer
-        Dim pi As Integer
-        Dim n As Integer
+        Dim bearing As Integer
+        Dim arc_start As Integer
         Dim R As Byte
         Dim G As Byte
         Dim B As Byte
@@ -996,20 +996,20 @@ Module CommonRoutines
         t_lat(2) = t_latitude
         t_lon(2) = t_longitude
         half_poly_width = ConfigurationSettings.ArcWidth / 2.0
-        pi = storm_heading - half_poly_width
-        If pi < 0 Then
-            pi = pi + 360
+        bearing = storm_heading - half_poly_width
+        If bearing < 0 Then
+            bearing = bearing + 360
         End If
-        n = pi
-        ConvertRB2LL(Cell_latitude, Cell_longitude, max_speed_in_units_of_NM_per_10min, pi)
+        arc_start = bearing
+        ConvertRB2LL(Cell_latitude, Cell_longitude, max_speed_in_units_of_NM_per_10min, bearing)
         t_lat(3) = t_latitude
         t_lon(3) = t_longitude
-        pi = storm_heading + half_poly_width
-        If pi >= 360 Then
-            pi = pi - 360
+        bearing = storm_heading + half_poly_width
+        If bearing >= 360 Then
+            bearing = bearing - 360
         End If
-        arc_end = pi
-        ConvertRB2LL(Cell_latitude, Cell_longitude, max_speed_in_units_of_NM_per_10min, pi)
+        arc_end = bearing
+        ConvertRB2LL(Cell_latitude, Cell_longitude, max_speed_in_units_of_NM_per_10min, bearing)
         t_lat(4) = t_latitude
         t_lon(4) = t_longitude
 
@@ -1018,11 +1018,11 @@ Module CommonRoutines
                       & "," & Str(ConfigurationSettings.TransParent))
         placeFile.WriteLine(Str(t_lat(3)) & ", " & Str(t_lon(3)) & "," & Str(R) & "," & Str(G) & "," & Str(B) _
                                   & "," & Str(ConfigurationSettings.TransParent))
-        If (arc_end < n) Then arc_end = arc_end + 360
-        For LoopVar As Integer = n To arc_end
-            pi = LoopVar
-            If pi >= 360 Then pi = pi - 360
-            ConvertRB2LL(Cell_latitude, Cell_longitude, max_speed_in_units_of_NM_per_10min, pi)
+        If (arc_end < arc_start) Then arc_end = arc_end + 360
+        For LoopVar As Integer = arc_start To arc_end
+            bearing = LoopVar
+            If bearing >= 360 Then bearing = bearing - 360
+            ConvertRB2LL(Cell_latitude, Cell_longitude, max_speed_in_units_of_NM_per_10min, bearing)
             placeFile.WriteLine(Str(t_latitude) & ", " & Str(t_longitude) & "," & Str(R) & "," & Str(G) & "," & Str(B) _
                                   & "," & Str(ConfigurationSettings.TransParent))
         Next
@@ -1041,20 +1041,20 @@ Module CommonRoutines
             t_lon(2) = t_lon(4)
 
             half_poly_width = ConfigurationSettings.ArcWidth / 2.0
-            pi = storm_heading - half_poly_width
-            If pi < 0 Then
-                pi = pi + 360
+            bearing = storm_heading - half_poly_width
+            If bearing < 0 Then
+                bearing = bearing + 360
             End If
-            n = pi
-            ConvertRB2LL(Cell_latitude, Cell_longitude, max_speed_in_units_of_NM_per_10min, pi)
+            arc_start = bearing
+            ConvertRB2LL(Cell_latitude, Cell_longitude, max_speed_in_units_of_NM_per_10min, bearing)
             t_lat(3) = t_latitude
             t_lon(3) = t_longitude
-            pi = storm_heading + half_poly_width
-            If pi > 360 Then
-                pi = pi - 360
+            bearing = storm_heading + half_poly_width
+            If bearing > 360 Then
+                bearing = bearing - 360
             End If
-            arc_end = pi
-            ConvertRB2LL(Cell_latitude, Cell_longitude, max_speed_in_units_of_NM_per_10min, pi)
+            arc_end = bearing
+            ConvertRB2LL(Cell_latitude, Cell_longitude, max_speed_in_units_of_NM_per_10min, bearing)
             t_lat(4) = t_latitude
             t_lon(4) = t_longitude
             placeFile.WriteLine("Polygon:")
@@ -1062,11 +1062,11 @@ Module CommonRoutines
                           & "," & Str(ConfigurationSettings.TransParent))
             placeFile.WriteLine(Str(t_lat(3)) & ", " & Str(t_lon(3)) & "," & Str(R) & "," & Str(G) & "," & Str(B) _
                                           & "," & Str(ConfigurationSettings.TransParent))
-            If (arc_end < n) Then arc_end = arc_end + 360
-            For LoopVar As Integer = n To arc_end
-                pi = LoopVar
-                If pi >= 360 Then pi = pi - 360
-                ConvertRB2LL(Cell_latitude, Cell_longitude, max_speed_in_units_of_NM_per_10min, pi)
+            If (arc_end < arc_start) Then arc_end = arc_end + 360
+            For LoopVar As Integer = arc_start To arc_end
+                bearing = LoopVar
+                If bearing >= 360 Then bearing = bearing - 360
+                ConvertRB2LL(Cell_latitude, Cell_longitude, max_speed_in_units_of_NM_per_10min, bearing)
 
                 placeFile.WriteLine(Str(t_latitude) & ", " & Str(t_longitude) & "," & Str(R) & "," & Str(G) _
                                             & "," & Str(B) & "," & Str(ConfigurationSettings.TransParent))
@@ -1075,15 +1075,15 @@ Module CommonRoutines
                           & "," & Str(ConfigurationSettings.TransParent))
             placeFile.WriteLine(Str(t_lat(2)) & ", " & Str(t_lon(2)) & "," & Str(R) & "," & Str(G) & "," & Str(B) _
                           & "," & Str(ConfigurationSettings.TransParent))
-            If (arc_end < n) Then
+            If (arc_end < arc_start) Then
                 arc_end = arc_end + 360
             End If
-            For LoopVar As Integer = arc_end To n Step -1
-                pi = LoopVar
-                If pi >= 360 Then
-                    pi = pi - 360
+            For LoopVar As Integer = arc_end To arc_start Step -1
+                bearing = LoopVar
+                If bearing >= 360 Then
+                    bearing = bearing - 360
                 End If
-                ConvertRB2LL(Cell_latitude, Cell_longitude, Storm_Cells(Index).speed * (0.25 * (radarResolution - 1)), pi)
+                ConvertRB2LL(Cell_latitude, Cell_longitude, Storm_Cells(Index).speed * (0.25 * (radarResolution - 1)), bearing)
                 placeFile.WriteLine(Str(t_latitude) & ", " & Str(t_longitude) & "," & Str(R) & "," & Str(G) & "," & Str(B) _
                       & "," & Str(ConfigurationSettings.TransParent))
             Next
@@ -1093,10 +1093,10 @@ Module CommonRoutines
         placeFile.WriteLine(Str(Cell_latitude) & ", " & Str(Cell_longitude))
         placeFile.WriteLine(Str(t_lat(3)) & ", " & Str(t_lon(3)))
 
-        For LoopVar As Integer = n To arc_end
-            pi = LoopVar
-            If pi > 360 Then pi = pi - 360
-            ConvertRB2LL(Cell_latitude, Cell_longitude, max_speed_in_units_of_NM_per_10min + 0.001F, pi)
+        For LoopVar As Integer = arc_start To arc_end
+            bearing = LoopVar
+            If bearing > 360 Then bearing = bearing - 360
+            ConvertRB2LL(Cell_latitude, Cell_longitude, max_speed_in_units_of_NM_per_10min + 0.001F, bearing)
             placeFile.WriteLine(Str(t_latitude) & ", " & Str(t_longitude))
         Next
         placeFile.WriteLine(Str(t_lat(4)) & ", " & Str(t_lon(4)))
@@ -1159,7 +1159,7 @@ Module CommonRoutines
 
     End Sub
 
-    Public Sub MakeRangeCirle(placeFile As StreamWriter)
+    Public Sub MakeRangeCircle(placeFile As StreamWriter)
         Dim direction As Integer
         placeFile.WriteLine("Line: 1,0")
 
@@ -1193,7 +1193,7 @@ Module CommonRoutines
         Dim minlon As Single
         Dim maxlat As Single
         Dim maxlon As Single
-        Dim dist As Single
+        Dim eta_mins As Single
         Dim etaStr As String
         Dim element As String
         Dim city_list As String = Nothing
@@ -1259,13 +1259,13 @@ Module CommonRoutines
 
             Else
 
-                dist = CalculateETA(Cell_latitude, Cell_longitude, cty_lat, cty_long, spd)
+                eta_mins = CalculateETA(Cell_latitude, Cell_longitude, cty_lat, cty_long, spd)
 
-                If dist >= 0 Then
+                If eta_mins >= 0 Then
 
-                    etaStr = ConvertTime(dist)
-                    ScitForm.ETAList.Items.Add(String.Format("{00:n1}", dist) & vbTab & etaStr & vbTab & elem(0))
-                    etafile.WriteLine(cell_id & vbTab & String.Format("{00:n1}", dist) & vbTab & etaStr & "    " & vbTab & elem(0))
+                    etaStr = ConvertTime(eta_mins)
+                    ScitForm.ETAList.Items.Add(String.Format("{00:n1}", eta_mins) & vbTab & etaStr & vbTab & elem(0))
+                    etafile.WriteLine(cell_id & vbTab & String.Format("{00:n1}", eta_mins) & vbTab & etaStr & "    " & vbTab & elem(0))
                 End If
             End If
         End While

@@ -34,9 +34,9 @@ Public Class StatusForm
 
         ' Big-endian 32-bit seconds from bytes 34-37. Bytes 0,0,168,192 give 168*256+192 = 43200,
         ' shown as 12:00. Only the Hours component is used, so whole days drop off.
-        Dim modzcut As Long = CType(data(34) * 256 ^ 3, Int64) + CType(data(35) * 256 ^ 2, Int64) + CType(data(36) * 256.0, Int64) + CType(data(37), Int64)
+        Dim report_time_seconds As Long = CType(data(34) * 256 ^ 3, Int64) + CType(data(35) * 256 ^ 2, Int64) + CType(data(36) * 256.0, Int64) + CType(data(37), Int64)
 
-        Dim time As TimeSpan = TimeSpan.FromSeconds(modzcut)
+        Dim time As TimeSpan = TimeSpan.FromSeconds(report_time_seconds)
         ReportTime.Text = Format(time.Hours, "D2") & ":" & Format(time.Minutes, "D2")
         ICAO.Text = ICAO_CODE
         City.Text = ICAO_CITY
@@ -63,7 +63,7 @@ Public Class StatusForm
         Dim scanning_status As Byte = 0
         Dim rda_alarms As Int32
         Dim rpg_alarms As Int32
-        Dim vcp_prod As String = Nothing
+        Dim rda_alarm_text As String = Nothing
         Dim scan_op As String = Nothing
         Dim rda_msg As String
 
@@ -80,40 +80,40 @@ Public Class StatusForm
         rpg_alarms = CType(data(108) * 256.0 + data(109), Int32)
 
         'Process RDA Alarms
-        vcp_prod = Nothing
+        rda_alarm_text = Nothing
         ' Each set bit in the RDA alarm word adds one line of text.
         If (rda_alarms And 1) = 1 Then
-            vcp_prod = "Indeterminate" & vbCrLf
+            rda_alarm_text = "Indeterminate" & vbCrLf
         End If
         If (rda_alarms And 2) = 2 Then
-            vcp_prod = vcp_prod + "Tower/Utilities" & vbCrLf
+            rda_alarm_text = rda_alarm_text + "Tower/Utilities" & vbCrLf
         End If
         If (rda_alarms And 4) = 4 Then
-            vcp_prod = vcp_prod + "Pedestal" & vbCrLf
+            rda_alarm_text = rda_alarm_text + "Pedestal" & vbCrLf
         End If
         If (rda_alarms And 8) = 8 Then
-            vcp_prod = vcp_prod + "Transmitter" & vbCrLf
+            rda_alarm_text = rda_alarm_text + "Transmitter" & vbCrLf
         End If
         If (rda_alarms And 16) = 16 Then
-            vcp_prod = vcp_prod + "Receiver" & vbCrLf
+            rda_alarm_text = rda_alarm_text + "Receiver" & vbCrLf
         End If
         If (rda_alarms And 32) = 32 Then
-            vcp_prod = vcp_prod + "RDA Control" & vbCrLf
+            rda_alarm_text = rda_alarm_text + "RDA Control" & vbCrLf
         End If
         If (rda_alarms And 64) = 64 Then
-            vcp_prod = vcp_prod + "RDA Communications" & vbCrLf
+            rda_alarm_text = rda_alarm_text + "RDA Communications" & vbCrLf
         End If
         If (rda_alarms And 128) = 128 Then
-            vcp_prod = vcp_prod + "Signal Processor"
+            rda_alarm_text = rda_alarm_text + "Signal Processor"
         End If
         ' Any nonzero RDA alarm word turns the status red.
         If rda_alarms <> 0 Then
             RDAStatus.ForeColor = Color.Red
         Else
-            vcp_prod = "No Alarms"
+            rda_alarm_text = "No Alarms"
             RDAStatus.ForeColor = Color.ForestGreen
         End If
-        RDAAlarmTextBox.Text = vcp_prod
+        RDAAlarmTextBox.Text = rda_alarm_text
 
         'Process RPG Alarms
         scan_op = Nothing
