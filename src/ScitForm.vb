@@ -3,25 +3,24 @@ Option Compare Text
 Public Class ScitForm
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim PromptForLicense As Boolean = True
+        Dim PromptForConfiguration As Boolean = True
         Dim ValidLicense As Boolean = False
 
-        System.Reflection.Assembly.GetExecutingAssembly.GetName().Version.ToString()
         SoftwareBuildDate = System.IO.File.GetCreationTime(Application.ExecutablePath).ToUniversalTime()
         SoftwareVersion = Application.ProductVersion
         Me.Text = "SCIT PRO Version " & SoftwareVersion
         ' Whether the settings file exists decides if this is a first run. Without it,
-        ' PromptForLicense stays True and the configuration screen opens later with the defaults
+        ' PromptForConfiguration stays True and the configuration screen opens later with the defaults
         ' below.
         If System.IO.File.Exists("SCITSettings.bin") Then
             ConfigurationSettings = ReadConfigFile()
-            PromptForLicense = False
+            PromptForConfiguration = False
         End If
 
-        Dim DefaultMESOFont As New Font("Arial", 16, FontStyle.Regular, GraphicsUnit.Pixel)
+        Dim DefaultCellIDFont As New Font("Arial", 16, FontStyle.Regular, GraphicsUnit.Pixel)
         ' Settings with no cell ID font fall back to a 16-pixel Arial in white.
         If IsNothing(ConfigurationSettings.CellIDFont) = True Then
-            ConfigurationSettings.CellIDFont = DefaultMESOFont
+            ConfigurationSettings.CellIDFont = DefaultCellIDFont
             ConfigurationSettings.CellIDColor = Color.White
         End If
         LicensedUserName = ConfigurationSettings.LicensedUserName
@@ -127,7 +126,7 @@ Public Class ScitForm
         ResetToZero()
 
         Timer1.Enabled = True
-        If PromptForLicense = True Then
+        If PromptForConfiguration = True Then
             PlayAlerts("Welcome to the storm cell identification and tracking processor")
             MsgBox("SCIT PRO has not yet been configured." & vbCrLf & "You will now be sent to the CONFIRGURATION screen.",, "SCIT PRO CONFIGURATION")
             ConfigurationSettings.AutoSizeWindow = True
@@ -152,7 +151,7 @@ Public Class ScitForm
             ConfigurationSettings.AutoStart = True
             ConfigurationForm.Show()
         End If
-        If ConfigurationSettings.CellIDFont IsNot DefaultMESOFont Then DefaultMESOFont.Dispose()
+        If ConfigurationSettings.CellIDFont IsNot DefaultCellIDFont Then DefaultCellIDFont.Dispose()
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
@@ -234,8 +233,7 @@ Public Class ScitForm
 
         ToolStripStatusLabel2.Text = "ACTIVE CELLS - " & Counter_Cells.ToString
 
-        Dim format As String = "HH:mm"
-        ToolStripStatusLabel5.Text = "Time: " + DateTime.Now.ToUniversalTime.ToString(format) & " UTC"
+        ToolStripStatusLabel5.Text = "Time: " + DateTime.Now.ToUniversalTime.ToString("HH:mm") & " UTC"
 
     End Sub
     Private Sub GetSCITFilesFromServer()
