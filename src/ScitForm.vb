@@ -388,8 +388,10 @@ Public Class ScitForm
         AlarmForm.Visible = True
     End Sub
 
-    Private Sub StormTableGrid_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles StormTableGrid.CellContentDoubleClick
-        ' Only the ID column (index 1) of a data row responds, because a header row has index -1.
+    Private Sub StormTableGrid_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles StormTableGrid.CellDoubleClick
+        ' A double-click anywhere in a cell raises this, on .NET and on Mono, which raises no
+        ' CellContentDoubleClick, so one double-click runs this once. Only the ID column (index 1)
+        ' of a data row responds, because a header row has index -1.
         If e.RowIndex <> -1 And e.ColumnIndex = 1 Then
             CellBeingTracked = StormTableGrid.Rows(e.RowIndex).Cells(1).Value.ToString
             UpdateCellTrend()
@@ -404,11 +406,6 @@ Public Class ScitForm
                 End If
             End If
         End If
-    End Sub
-
-    Private Sub StormTableGrid_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles StormTableGrid.CellDoubleClick
-        ' Mono raises this, and no CellContentDoubleClick, for a double-click on a cell.
-        StormTableGrid_CellContentDoubleClick(sender, e)
     End Sub
 
     Private Sub LOGToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LOGToolStripMenuItem.Click
